@@ -341,6 +341,9 @@ Public Class Form1
             Me.WindowState = FormWindowState.Minimized
         End If
         If objMenuItem Is ToolStripMenuItem_1_Ende Then
+            ' Mono's Application.Exit closes the forms without FormClosed, so the settings are taken
+            ' from the controls first.
+            SaveSettings()
             Application.Exit()
         End If
 

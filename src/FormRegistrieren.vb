@@ -26,9 +26,9 @@ Public Class FormRegistrieren
     '=====================================================
     'Delegates
     '=====================================================
-    Call sevLock_SetUserData(eUserData._NAME, TextBox1.Text)
+    Call sevLock_SetUserData(eUserData.UserName, TextBox1.Text)
     If sevLock_CheckKey(TextBox2.Text) Then
-      Call sevLock_SetUserData(eUserData._KEY, TextBox2.Text)
+      Call sevLock_SetUserData(eUserData.UserKey, TextBox2.Text)
       Call sevLock_SaveUserData()
       MsgBox(My.Resources.strKEYVALID & "!", MsgBoxStyle.Information, Form1.Text)
       Me.Close()
