@@ -17,7 +17,7 @@ Module Runner
         Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-US")
         Dim passed = 0, failed = 0
         For Each suite In Assembly.GetExecutingAssembly().GetTypes().Where(Function(t) t.Name.EndsWith("Tests")).OrderBy(Function(t) t.Name)
-            For Each test In suite.GetMethods(BindingFlags.Public Or BindingFlags.Static).OrderBy(Function(m) m.MetadataToken)
+            For Each test In suite.GetMethods(BindingFlags.Public Or BindingFlags.Static).Where(Function(m) m.ReturnType Is GetType(Void) And m.GetParameters().Length = 0).OrderBy(Function(m) m.MetadataToken)
                 Try
                     test.Invoke(Nothing, Nothing)
                     passed += 1

@@ -11,7 +11,9 @@ Module Server
             Using client = listener.AcceptTcpClient(), stream = client.GetStream()
                 Dim reader As New StreamReader(stream)
                 ' The request line names the path, through a proxy as a whole URL.
-                Dim target = reader.ReadLine().Split(" "c)(1)
+                Dim request = reader.ReadLine()
+                If request Is Nothing Then Continue Do
+                Dim target = request.Split(" "c)(1)
                 Do While reader.ReadLine() <> ""
                 Loop
                 Dim file = Path.Combine(args(1), Path.GetFileName(New Uri(New Uri("http://127.0.0.1/"), target).AbsolutePath))
