@@ -31,13 +31,7 @@ Module CadTests
                            Dimension("AcDbRadialDimension", "0", "300"),
                            String.Join(vbTab, "LINE", "AcDbLine", "0"))
         Dim main = ShowMain()
-        main.RadioButton1.Checked = True
-        main.CheckBox1.Checked = True
-        main.RadioButton5.Checked = True
-        main.RadioButton7.Checked = True
-        main.CheckBox4.Checked = False
-        main.CheckBox2.Checked = False
-        main.CheckBox3.Checked = True
+        Choose({main.RadioButton1, main.CheckBox1, main.RadioButton5, main.RadioButton7, main.CheckBox3}, {main.CheckBox4, main.CheckBox2})
         Same("Objects selected: 6" & vbCrLf & "Objects changed: 4" & vbCrLf & vbCrLf & "Objects on locked layers: 1" & vbCrLf & "Objects that did not match: 1", Click(main.Button1))
         Dim texts = Entities(file).Select(Function(e) e(8)).ToArray()
         Same("L=\A1;87\Q;{\A1;{\H0.750000x;\S5^;}} cm", texts(0), "below one metre in cm, raised")
@@ -51,12 +45,7 @@ Module CadTests
     Sub ApplyWithRoundingAndOtherUnits()
         Dim file = Drawing(Dimension("AcDbRotatedDimension", "0", "87.3"), Dimension("AcDbRotatedDimension", "0", "123.61"))
         Dim main = ShowMain()
-        main.RadioButton2.Checked = True
-        main.CheckBox1.Checked = True
-        main.RadioButton6.Checked = True
-        main.RadioButton8.Checked = True
-        main.CheckBox4.Checked = True
-        main.CheckBox2.Checked = False
+        Choose({main.RadioButton2, main.CheckBox1, main.RadioButton6, main.RadioButton8, main.CheckBox4}, {main.CheckBox2})
         Click(main.Button1)
         Same("\A1;87\Q;{\A1;{\H1.000000x;\S25^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", String.Join("|", Entities(file).Select(Function(e) e(8))), "0.1 mm rounded to 2.5 mm")
         file = Drawing(Dimension("AcDbRotatedDimension", "0", "87.3"), Dimension("AcDbRotatedDimension", "0", "123.7"))
@@ -64,10 +53,7 @@ Module CadTests
         Click(main.Button1)
         Same("\A1;87\Q;{\A1;{\H1.000000x;\S5^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", String.Join("|", Entities(file).Select(Function(e) e(8))), "1 mm rounded to 5 mm")
         file = Drawing(Dimension("AcDbRadialDimension", "0", "0.875"), Dimension("AcDbRotatedDimension", "0", "1.2"))
-        main.RadioButton3.Checked = True
-        main.CheckBox1.Checked = False
-        main.CheckBox4.Checked = False
-        main.CheckBox3.Checked = False
+        Choose({main.RadioButton3}, {main.CheckBox1, main.CheckBox4, main.CheckBox3})
         Same("Objects selected: 2" & vbCrLf & "Objects changed: 2" & vbCrLf, Click(main.Button1))
         Same("\A1;87.5|\A1;1.20", String.Join("|", Entities(file).Select(Function(e) e(8))), "metres, nothing raised, every dimension type")
     End Sub
@@ -79,12 +65,7 @@ Module CadTests
             Dim file = Drawing(Dimension("AcDbRotatedDimension", "0", "875", ","), Dimension("AcDbRotatedDimension", "0", "1236", ","),
                                Dimension("AcDbRotatedDimension", "0", "999.6", ","), Dimension("AcDbRotatedDimension", "0", "875", "."))
             Dim main = ShowMain()
-            main.RadioButton1.Checked = True
-            main.CheckBox1.Checked = True
-            main.RadioButton4.Checked = True
-            main.RadioButton7.Checked = True
-            main.CheckBox4.Checked = False
-            main.CheckBox2.Checked = False
+            Choose({main.RadioButton1, main.CheckBox1, main.RadioButton4, main.RadioButton7}, {main.CheckBox4, main.CheckBox2})
             Click(main.Button1)
             Same("\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}|\A1;1,23\Q;{\A1;{\H0.500000x;\S6^;}}|\A1;1,00|\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}",
                  String.Join("|", Entities(file).Select(Function(e) e(8))))

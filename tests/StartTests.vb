@@ -1,7 +1,13 @@
 Module StartTests
 
     Sub Start()
-        Dim main = ShowMain()
+        ' The program's start: My.Application makes Form1 its main form.
+        Dim application = iXDim.My.MyProject.Application
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        application.GetType().GetMethod("OnCreateMainForm", flags).Invoke(application, Nothing)
+        Dim main As iXDim.Form1 = application.GetType().GetProperty("MainForm", flags).GetValue(application)
+        Check(main IsNot Nothing, "Form1 is the main form")
+        ShowMain(main)
         Same("iXDim 1.2", main.Text)
         Same("Error at program start!", String.Join("|", StartMessages))
         Check(ExitAsked, "the refused licence check asks the application to exit")
@@ -10,17 +16,17 @@ Module StartTests
         Same("0.50|0.75|1.00", main.RadioButton4.Text & "|" & main.RadioButton5.Text & "|" & main.RadioButton6.Text)
         Same(257, main.ComboBox1.Items.Count)
         Same("ByLayer|ByBlock|Color 1 (Red)|Color 255", main.ComboBox1.Items(0) & "|" & main.ComboBox1.Items(1) & "|" & main.ComboBox1.Items(2) & "|" & main.ComboBox1.Items(256))
-        Same(iXDim.My.MySettings.Default.TextfarbeIndex, main.ComboBox1.SelectedIndex)
+        Dim settings = iXDim.My.MySettings.Default
+        Check({main.RadioButton1, main.RadioButton2, main.RadioButton3}(settings.BemEinheit - 1).Checked And
+              {main.RadioButton4, main.RadioButton5, main.RadioButton6}(settings.Faktor - 1).Checked And
+              {main.RadioButton7, main.RadioButton8}(settings.Genauigkeit - 1).Checked, "unit, factor and precision loaded")
+        Same(settings.TextfarbeIndex, main.ComboBox1.SelectedIndex)
         Check(main.RadioButton10.Checked And Not main.RadioButton10.Enabled And Not main.RadioButton9.Enabled, "on-screen selection forced")
     End Sub
 
     Sub SettingsComeBack()
         Dim main = ShowMain()
-        main.RadioButton1.Checked = True
-        main.RadioButton6.Checked = True
-        main.RadioButton8.Checked = True
-        main.CheckBox1.Checked = False
-        main.CheckBox4.Checked = True
+        Choose({main.RadioButton1, main.RadioButton6, main.RadioButton8, main.CheckBox4}, {main.CheckBox1})
         main.ComboBox1.SelectedIndex = 7
         main.Location = New Point(123, 45)
         main.Close()

@@ -13,8 +13,8 @@ Module Ui
     ''' Shows a new Form1 as the program does; the exit that the refused licence check asks for is
     ''' held, so Load runs to its end.
     ''' </summary>
-    Function ShowMain() As iXDim.Form1
-        Dim main As New iXDim.Form1
+    Function ShowMain(Optional main As iXDim.Form1 = Nothing) As iXDim.Form1
+        If main Is Nothing Then main = New iXDim.Form1
         ExitAsked = False
         AddHandler main.FormClosing, Sub(sender, e)
                                          If e.CloseReason = CloseReason.ApplicationExitCall Then
@@ -49,6 +49,16 @@ Module Ui
         End Try
         Return seen
     End Function
+
+    ''' <summary>Sets options on the window as a user does: checks the first ones, unchecks the others.</summary>
+    Sub Choose(checked As Object(), Optional unchecked As Object() = Nothing)
+        For Each box In checked
+            box.Checked = True
+        Next
+        For Each box In If(unchecked, {})
+            box.Checked = False
+        Next
+    End Sub
 
     ''' <summary>Lets the window manager answer: pumps events until the condition holds, 5 s at most.</summary>
     Function Settled(condition As Func(Of Boolean)) As Boolean

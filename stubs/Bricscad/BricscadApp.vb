@@ -13,7 +13,7 @@ Namespace BricscadApp
         Public ReadOnly Property Version As String = "17.2"
 
         ''' <summary>
-        ''' Opens the drawing file named by BRICSCAD_DRAWING; fails when it does not exist.
+        ''' Opens the drawing file named by BRICSCAD_DRAWING afresh; fails when it does not exist.
         ''' </summary>
         Public ReadOnly Property ActiveDocument As AcadDocument
             Get
