@@ -11,7 +11,6 @@ Module Runner
     <STAThread>
     Function Main() As Integer
         Dim home = Path.Combine(Path.GetTempPath(), "ixdim-tests-" & Process.GetCurrentProcess().Id)
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(home, "config"))
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(home, "data"))
         Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
         Thread.CurrentThread.CurrentUICulture = New CultureInfo("en-US")
