@@ -18,6 +18,11 @@ Module CadTests
         Return IO.File.ReadAllLines(file).Where(Function(l) Not l.StartsWith("LAYER")).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
     End Function
 
+    ''' <summary>The text overrides of the drawing's entities, joined by "|".</summary>
+    Function Texts(file As String) As String
+        Return String.Join("|", Entities(file).Select(Function(e) e(8)))
+    End Function
+
     Function Click(button As Button) As String
         Return Boxes(AddressOf button.PerformClick).Single()
     End Function
@@ -47,15 +52,15 @@ Module CadTests
         Dim main = ShowMain()
         Choose({main.RadioButton2, main.CheckBox1, main.RadioButton6, main.RadioButton8, main.CheckBox4}, {main.CheckBox2})
         Click(main.Button1)
-        Same("\A1;87\Q;{\A1;{\H1.000000x;\S25^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", String.Join("|", Entities(file).Select(Function(e) e(8))), "0.1 mm rounded to 2.5 mm")
+        Same("\A1;87\Q;{\A1;{\H1.000000x;\S25^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", Texts(file), "0.1 mm rounded to 2.5 mm")
         file = Drawing(Dimension("AcDbRotatedDimension", "0", "87.3"), Dimension("AcDbRotatedDimension", "0", "123.7"))
         main.RadioButton7.Checked = True
         Click(main.Button1)
-        Same("\A1;87\Q;{\A1;{\H1.000000x;\S5^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", String.Join("|", Entities(file).Select(Function(e) e(8))), "1 mm rounded to 5 mm")
+        Same("\A1;87\Q;{\A1;{\H1.000000x;\S5^;}}|\A1;1.23\Q;{\A1;{\H1.000000x;\S5^;}}", Texts(file), "1 mm rounded to 5 mm")
         file = Drawing(Dimension("AcDbRadialDimension", "0", "0.875"), Dimension("AcDbRotatedDimension", "0", "1.2"))
         Choose({main.RadioButton3}, {main.CheckBox1, main.CheckBox4, main.CheckBox3})
         Same("Objects selected: 2" & vbCrLf & "Objects changed: 2" & vbCrLf, Click(main.Button1))
-        Same("\A1;87.5|\A1;1.20", String.Join("|", Entities(file).Select(Function(e) e(8))), "metres, nothing raised, every dimension type")
+        Same("\A1;87.5|\A1;1.20", Texts(file), "metres, nothing raised, every dimension type")
     End Sub
 
     Sub ApplyWithCommaSeparator()
@@ -68,7 +73,7 @@ Module CadTests
             Choose({main.RadioButton1, main.CheckBox1, main.RadioButton4, main.RadioButton7}, {main.CheckBox4, main.CheckBox2})
             Click(main.Button1)
             Same("\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}|\A1;1,23\Q;{\A1;{\H0.500000x;\S6^;}}|\A1;1,00|\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}",
-                 String.Join("|", Entities(file).Select(Function(e) e(8))))
+                 Texts(file))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
