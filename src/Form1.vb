@@ -528,7 +528,7 @@ Public Class Form1
     ''' </summary>
     Private Sub CAD_ClearSelSets()
         Try
-            For i As Integer = 0 To ThisDrawing.SelectionSets.Count - 1
+            For i As Integer = ThisDrawing.SelectionSets.Count - 1 To 0 Step -1
                 ThisDrawing.SelectionSets.Item(i).Delete()
             Next
         Catch
@@ -600,7 +600,7 @@ Public Class Form1
         Dim iGeaendert As Integer = 0
 
         If oSelSet.Count > 0 Then
-            For Each oEntity In ThisDrawing.ActiveSelectionSet
+            For Each oEntity In oSelSet
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 iBemZaehler = iBemZaehler + 1
 
@@ -641,10 +641,10 @@ Public Class Form1
                             End If
 
                             sMassNeu = CStr(dblMass)
-                            ' CStr and Format follow the current culture, so a comma from them is
-                            ' swapped for the dimension's own separator. The Split below looks for
+                            ' CStr and Format follow the current culture, so its decimal separator
+                            ' is swapped for the dimension's own separator. The Split below looks for
                             ' that separator.
-                            sMassNeu = Replace(sMassNeu, ",", .DecimalSeparator)
+                            sMassNeu = Replace(sMassNeu, Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, .DecimalSeparator)
 
                             'Bemassung auf Meter in Zentimeter
                             iPosKomma = InStr(1, sMassNeu, .DecimalSeparator, CompareMethod.Text)
@@ -681,7 +681,7 @@ Public Class Form1
                                 If CheckBox4.Checked Then dblMass = RundenAuf_025(dblMass, False)
                                 sMassNeu = Format(dblMass, "0.00##")
                             End If
-                            sMassNeu = Replace(sMassNeu, ",", .DecimalSeparator)
+                            sMassNeu = Replace(sMassNeu, Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, .DecimalSeparator)
 
                             'completed: Bemassung cm in m  
                             If CheckBox1.Checked Then
@@ -839,7 +839,7 @@ Public Class Form1
 
         If oSelSet.Count > 0 Then
 
-            For Each ent In ThisDrawing.ActiveSelectionSet
+            For Each ent In oSelSet
                 ProgressBar1.Value = ProgressBar1.Value + 1
                 iBemZaehler = iBemZaehler + 1
 

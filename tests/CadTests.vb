@@ -34,8 +34,9 @@ Module CadTests
                            Dimension("AcDbRotatedDimension", "0", "999.6"),
                            Dimension("AcDbRotatedDimension", "L", "500"),
                            Dimension("AcDbRadialDimension", "0", "300"),
-                           String.Join(vbTab, "LINE", "AcDbLine", "0"))
+                           String.Join(vbTab, "LINE", "AcDbLine", "0", "", "", "", "", "", "", "", "picked"))
         Dim main = ShowMain()
+        ' The line picked by the user beforehand is no part of the filtered set that is rewritten.
         Choose({main.RadioButton1, main.CheckBox1, main.RadioButton5, main.RadioButton7, main.CheckBox3}, {main.CheckBox4, main.CheckBox2})
         Same("Objects selected: 6" & vbCrLf & "Objects changed: 4" & vbCrLf & vbCrLf & "Objects on locked layers: 1" & vbCrLf & "Objects that did not match: 1", Click(main.Button1))
         Dim texts = Entities(file).Select(Function(e) e(8)).ToArray()
@@ -63,17 +64,20 @@ Module CadTests
         Same("\A1;87.5|\A1;1.20", Texts(file), "metres, nothing raised, every dimension type")
     End Sub
 
+    ''' <summary>The texts follow the dimension's separator, whichever separator the system culture uses.</summary>
     Sub ApplyWithCommaSeparator()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         Try
-            Dim file = Drawing(Dimension("AcDbRotatedDimension", "0", "875", ","), Dimension("AcDbRotatedDimension", "0", "1236", ","),
-                               Dimension("AcDbRotatedDimension", "0", "999.6", ","), Dimension("AcDbRotatedDimension", "0", "875", "."))
-            Dim main = ShowMain()
-            Choose({main.RadioButton1, main.CheckBox1, main.RadioButton4, main.RadioButton7}, {main.CheckBox4, main.CheckBox2})
-            Click(main.Button1)
-            Same("\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}|\A1;1,23\Q;{\A1;{\H0.500000x;\S6^;}}|\A1;1,00|\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}",
-                 Texts(file))
+            For Each name In {"de-DE", "en-US"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+                Dim file = Drawing(Dimension("AcDbRotatedDimension", "0", "875", ","), Dimension("AcDbRotatedDimension", "0", "1236", ","),
+                                   Dimension("AcDbRotatedDimension", "0", "999.6", ","), Dimension("AcDbRotatedDimension", "0", "875", "."))
+                Dim main = ShowMain()
+                Choose({main.RadioButton1, main.CheckBox1, main.RadioButton4, main.RadioButton7}, {main.CheckBox4, main.CheckBox2})
+                Click(main.Button1)
+                Same("\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}|\A1;1,23\Q;{\A1;{\H0.500000x;\S6^;}}|\A1;1,00|\A1;87\Q;{\A1;{\H0.500000x;\S5^;}}",
+                     Texts(file), name)
+            Next
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
@@ -98,12 +102,12 @@ Module CadTests
         Dim file = Drawing(Dimension("AcDbRotatedDimension", "0", "875", colour:="1", override:="\A1;87.5", xdata:="1001=MELLAREN_iXDim|1070=256"),
                            Dimension("AcDbRotatedDimension", "0", "875", colour:="2", override:="\A1;87.5"),
                            Dimension("AcDbRotatedDimension", "L", "875", override:="\A1;87.5"),
-                           Dimension("AcDbRadialDimension", "0", "875", override:="\A1;87.5"))
+                           Dimension("AcDbRadialDimension", "0", "875", override:="\A1;87.5") & vbTab & "picked")
         Dim main = ShowMain()
         main.CheckBox3.Checked = True
         Same("Objects selected: 4" & vbCrLf & "Objects restored: 1" & vbCrLf & vbCrLf & "Objects on locked layers: 1" & vbCrLf &
              "Objects that did not match: 1" & vbCrLf & "Objects without a stored record: 1", Click(main.Button2))
-        Same("256|| 2|| 256|\A1;87.5| 256|\A1;87.5|", String.Join(" ", Entities(file).Select(Function(e) String.Join("|", e.Skip(7)))),
+        Same("256|| 2|| 256|\A1;87.5| 256|\A1;87.5||picked", String.Join(" ", Entities(file).Select(Function(e) String.Join("|", e.Skip(7)))),
              "colour back, text measured, record gone; locked and radial left alone")
         ' A dimension holding both records ends with the newer colour and is counted once for each.
         file = Drawing(Dimension("AcDbRotatedDimension", "0", "875", colour:="1", override:="x", xdata:="1001=evdeRen_BauBem|1070=5|1001=MELLAREN_iXDim|1070=7"))

@@ -28,8 +28,17 @@ Namespace BricscadApp
 
         Public ReadOnly Property Layers As New AcadLayers
         Public ReadOnly Property SelectionSets As New AcadSelectionSets(Me)
-        ''' <summary>The selection set filled last.</summary>
-        Public Property ActiveSelectionSet As AcadSelectionSet
+        ''' <summary>
+        ''' The drawing's active selection: the entities the user has picked in it (marked "picked"),
+        ''' whatever the named selection sets hold.
+        ''' </summary>
+        Public ReadOnly Property ActiveSelectionSet As AcadSelectionSet
+            Get
+                Dim picked As New AcadSelectionSet(SelectionSets)
+                picked.Items.AddRange(Entities.FindAll(Function(entity) entity.Picked))
+                Return picked
+            End Get
+        End Property
 
         Friend Sub New(file As String)
             FileName = IO.Path.GetFullPath(file)
@@ -104,7 +113,7 @@ Namespace BricscadApp
         Implements IEnumerable
 
         Private ReadOnly Owner As AcadSelectionSets
-        Private ReadOnly Items As New List(Of AcadEntity)
+        Friend ReadOnly Items As New List(Of AcadEntity)
 
         Friend Sub New(owner As AcadSelectionSets)
             Me.Owner = owner
@@ -140,7 +149,6 @@ Namespace BricscadApp
                 End If
                 If passes Then Items.Add(entity)
             Next
-            Owner.Document.ActiveSelectionSet = Me
         End Sub
 
         Public Sub Delete()
@@ -161,6 +169,7 @@ Namespace BricscadApp
         Private ReadOnly XTypes As New List(Of Short)
         Private ReadOnly XValues As New List(Of Object)
         Friend ReadOnly DxfType As String
+        Friend ReadOnly Picked As Boolean
 
         Public Property ObjectName As String
         Public Property Layer As String
@@ -173,11 +182,12 @@ Namespace BricscadApp
 
         ''' <summary>
         ''' Fields: DXF type, ObjectName, layer, measurement, decimal separator, prefix, suffix,
-        ''' text colour, text override, XData ("1001=App|1070=3|..."); missing ones are empty.
+        ''' text colour, text override, XData ("1001=App|1070=3|..."), "picked" when the user has
+        ''' picked it; missing ones are empty.
         ''' </summary>
         Friend Sub New(document As AcadDocument, fields As String())
             Me.Document = document
-            ReDim Preserve fields(9)
+            ReDim Preserve fields(10)
             DxfType = fields(0)
             ObjectName = fields(1)
             Layer = fields(2)
@@ -194,6 +204,7 @@ Namespace BricscadApp
                     XValues.Add(If(parts(0) = "1070", CObj(CShort(parts(1))), parts(1)))
                 Next
             End If
+            Picked = (fields(10) = "picked")
         End Sub
 
         Friend Function ToLine() As String
@@ -202,7 +213,7 @@ Namespace BricscadApp
                 groups.Add(XTypes(i) & "=" & XValues(i))
             Next
             Return String.Join(ControlChars.Tab, DxfType, ObjectName, Layer, Measurement.ToString(Globalization.CultureInfo.InvariantCulture), _
-                               DecimalSeparator, TextPrefix, TextSuffix, CInt(TextColor), TextOverride, String.Join("|", groups))
+                               DecimalSeparator, TextPrefix, TextSuffix, CInt(TextColor), TextOverride, String.Join("|", groups)) & If(Picked, ControlChars.Tab & "picked", "")
         End Function
 
         ''' <summary>Hands back Nothing for both when the entity holds no data of that application.</summary>
