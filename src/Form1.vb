@@ -64,7 +64,7 @@ Public Class Form1
 
         'labeling
         Me.Text = ProgName & " " & VersionShort
-        ToolStripStatusLabel1.Text = "Bricscad"
+        ToolStripStatusLabel1.Text = CAD_Programm
 
         'labeling: MenuStrip1
         menu_1_Programm.Text = "&" & strPROGRAM
@@ -404,7 +404,7 @@ Public Class Form1
             End If
         End If
         If objMenuItem Is ToolStripMenuItem_2_Info Then
-            MsgBox(ProgName & " " & Version & vbCrLf & strFOR & " Bricscad V11" & vbCrLf & vbCrLf & FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly.Location).LegalCopyright & " mellaren" & vbCrLf & "Softwareentwicklung Welnoza Telrotix" & vbCrLf & vbCrLf & strREGISTEREDTO & ":" & vbCrLf & USERNAME, MsgBoxStyle.Information, Me.Text)
+            MsgBox(ProgName & " " & Version & vbCrLf & strFOR & " " & CAD_Programm & CAD_Programm_Version & vbCrLf & vbCrLf & FileVersionInfo.GetVersionInfo(Reflection.Assembly.GetExecutingAssembly.Location).LegalCopyright & " mellaren" & vbCrLf & "Softwareentwicklung Welnoza Telrotix" & vbCrLf & vbCrLf & strREGISTEREDTO & ":" & vbCrLf & USERNAME, MsgBoxStyle.Information, Me.Text)
         End If
 
     End Sub
@@ -495,10 +495,10 @@ Public Class Form1
         Try
             ' With the path left out, GetObject only attaches to a running instance of that class
             ' and never starts one.
-            AcadApp = GetObject(, "BricscadApp.AcadApplication.11.0")
+            AcadApp = GetObject(, CAD_GetObject)
             AcadApp.Visible = True
         Catch
-            MsgBox("Bricscad " & strNOTFOUND & "!" & vbCrLf & vbCrLf & strPLEASELAUNCH & " Bricscad V11" & vbCrLf & strANDTRYAGAIN & "!", MsgBoxStyle.Critical, Me.Text)
+            MsgBox(CAD_Programm & " " & strNOTFOUND & "!" & vbCrLf & vbCrLf & strPLEASELAUNCH & " " & CAD_Programm & CAD_Programm_Version & vbCrLf & strANDTRYAGAIN & "!", MsgBoxStyle.Critical, Me.Text)
             Return False
         End Try
 
