@@ -40,7 +40,7 @@ Public Class Form1
     ''' </summary>
     Private Sub GeneralErrorHandler(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
         Dim sFehler As String
-        sFehler = strUNEXPECTEDERROR & ": " & vbCrLf & e.Exception.Message.ToString
+        sFehler = strUNEXPECTEDERROR & ": " & vbCrLf & e.Exception.Message
         MsgBox(sFehler & vbCrLf & vbCrLf & strCONTACTSUPPORT & "!", MsgBoxStyle.Critical, Me.Text)
         System.Diagnostics.Process.Start("mailto:info@zalmerex.de?subject=" & strSUPPORTREQUEST & " " & ProgName & " " & Version & "&body=" & _
                                          sFehler & "%0D%0A" & System.Environment.OSVersion.ToString & ", Bricscad%0D%0A" & strREGISTEREDTO & ": " & USERNAME)
@@ -371,9 +371,9 @@ Public Class Form1
         End If
         If objMenuItem Is ToolStripMenuItem_2_Homepage Then
             If CultureInfo.CurrentUICulture.Name.StartsWith("de-") Then
-                Process.Start("http://www." & LCase(Form1.ProgName) & ".zalmerex.de")
+                Process.Start("http://www." & LCase(ProgName) & ".zalmerex.de")
             Else
-                Process.Start("http://www." & LCase(Form1.ProgName) & ".en.zalmerex.de")
+                Process.Start("http://www." & LCase(ProgName) & ".en.zalmerex.de")
             End If
         End If
         If objMenuItem Is ToolStripMenuItem_2_Support Then
@@ -382,7 +382,7 @@ Public Class Form1
         End If
         If objMenuItem Is ToolStripMenuItem_2_Update Then
             'Update-Check
-            Dim iVersionCheck As Integer : iVersionCheck = isCurrentVersion()
+            Dim iVersionCheck As Integer = isCurrentVersion()
             If iVersionCheck = 1 Then
                 'aktuell
                 MsgBox(strUPDATEOK & "!", MsgBoxStyle.Information, Me.Text)
@@ -391,13 +391,12 @@ Public Class Form1
                 MsgBox(strUPDATEFAILED & "!", MsgBoxStyle.Exclamation, Me.Text)
             Else
                 'Update
-                Dim iXDimUMsgBoxResult As Object = MsgBox(ProgName & " " & Version & vbCrLf & vbCrLf & strNEWVERSION & "!" & vbCrLf & vbCrLf & "Version: " & sVersion & vbCrLf & vbCrLf & strOPENHOMEPAGE & "?", MsgBoxStyle.Information Or MsgBoxStyle.OkCancel, Me.Text)
-                Select Case iXDimUMsgBoxResult
+                Select Case MsgBox(ProgName & " " & Version & vbCrLf & vbCrLf & strNEWVERSION & "!" & vbCrLf & vbCrLf & "Version: " & sVersion & vbCrLf & vbCrLf & strOPENHOMEPAGE & "?", MsgBoxStyle.Information Or MsgBoxStyle.OkCancel, Me.Text)
                     Case MsgBoxResult.Ok
                         If System.Globalization.CultureInfo.CurrentUICulture.Name.StartsWith("de-") Then
-                            Process.Start("http://www." & LCase(Form1.ProgName) & ".zalmerex.de")
+                            Process.Start("http://www." & LCase(ProgName) & ".zalmerex.de")
                         Else
-                            Process.Start("http://www." & LCase(Form1.ProgName) & ".en.zalmerex.de")
+                            Process.Start("http://www." & LCase(ProgName) & ".en.zalmerex.de")
                         End If
                     Case MsgBoxResult.Cancel
                 End Select
@@ -441,7 +440,7 @@ Public Class Form1
         Try
             Dim updateStringFile As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal) & "\" & ProgName & ".update.ver"
 
-            My.Computer.Network.DownloadFile("http://www.zalmerex.de/downloads/" & LCase(Form1.ProgName) & "/" & LCase(ProgName) & ".version", updateStringFile)
+            My.Computer.Network.DownloadFile("http://www.zalmerex.de/downloads/" & LCase(ProgName) & "/" & LCase(ProgName) & ".version", updateStringFile)
 
             Dim streamReader As StreamReader = New StreamReader(updateStringFile)
             sVersion = streamReader.ReadLine()
