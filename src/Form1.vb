@@ -578,11 +578,11 @@ Public Class Form1
         Me.Cursor = Cursors.WaitCursor
 
         ' Drawing units per metre: mm 1000, cm 100, m 1.
-        Dim iUeberschreibung As Integer 'Faktor: Meter, Zentimeter oder Millimeter
+        Dim iEinheitenProMeter As Integer 'Faktor: Meter, Zentimeter oder Millimeter
         'Bem Einheit
-        If RadioButton1.Checked Then iUeberschreibung = 1000
-        If RadioButton2.Checked Then iUeberschreibung = 100
-        If RadioButton3.Checked Then iUeberschreibung = 1
+        If RadioButton1.Checked Then iEinheitenProMeter = 1000
+        If RadioButton2.Checked Then iEinheitenProMeter = 100
+        If RadioButton3.Checked Then iEinheitenProMeter = 1
 
         ' The setting number is only a start value. The text of the checked button, e.g. "0.75",
         ' replaces it and goes straight into the \H code, so these button texts must stay plain
@@ -621,11 +621,11 @@ Public Class Form1
                         Dim iPosKomma As Integer
 
                         ' Values below one metre are written in centimetres and larger values in
-                        ' metres. iUeberschreibung is the number of drawing units per metre.
-                        If oEntity.Measurement < iUeberschreibung Then
+                        ' metres. iEinheitenProMeter is the number of drawing units per metre.
+                        If oEntity.Measurement < iEinheitenProMeter Then
 
                             ' Example: with the mm unit, 875 becomes 875 / 1000 * 100 = 87.5 cm.
-                            dblMass = (oEntity.Measurement / iUeberschreibung) * 100
+                            dblMass = (oEntity.Measurement / iEinheitenProMeter) * 100
 
                             If RadioButton7.Checked = True Then
                                 'Genauigkeit "1" mm 
@@ -664,7 +664,7 @@ Public Class Form1
                             End If
 
                         Else
-                            dblMass = (oEntity.Measurement / iUeberschreibung)
+                            dblMass = (oEntity.Measurement / iEinheitenProMeter)
                             If RadioButton7.Checked = True Then
                                 'Genauigkeit "1" mm 
                                 dblMass = Math.Round(dblMass, 3) 'Auf drei Nachkommastellen runden
@@ -682,7 +682,7 @@ Public Class Form1
                             End If
                             sMassNeu = Replace(sMassNeu, Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, .DecimalSeparator)
 
-                            'completed: Bemassung cm in m  
+                            'Bemassung cm in m
                             If CheckBox1.Checked Then
                                 objArray = Split(sMassNeu, .DecimalSeparator, , CompareMethod.Text)
                                 ' With two or fewer decimals nothing is raised, so "1.20" stays
@@ -748,7 +748,7 @@ Public Class Form1
                             xValue(1) = .TextColor
                             oEntity.SetXData(xType, xValue)
 
-                            'infext ändern
+                            'neue Textfarbe setzen
                             Select Case ComboBox1.SelectedIndex
                                 Case 0 : .TextColor = BricscadDb.ACAD_COLOR.acByLayer
                                 Case 1 : .TextColor = BricscadDb.ACAD_COLOR.acByBlock
