@@ -11,7 +11,7 @@ Public Class FormRegistrieren
     Me.Label4.Text = My.Resources.strEXAMPLEKEY
     Me.Label5.Text = My.Resources.strENTERNAMEKEY & "!"
     ' The product name is fixed text and is not localised.
-    Me.Label6.Text = "iXDim"
+    Me.Label6.Text = Form1.ProgName
 
     Me.Button1.Text = My.Resources.strUNLOCK
     Me.Button2.Text = My.Resources.strCANCEL
@@ -54,9 +54,9 @@ Public Class FormRegistrieren
     If System.Globalization.CultureInfo.CurrentUICulture.Name.StartsWith("de-") Then
       ' Only culture names starting with "de-" get the German page, e.g. "de-AT"; a bare "de" gets
       ' the English one.
-      System.Diagnostics.Process.Start("http://www." & LCase("iXDim") & ".plugin-vendor.example")
+      System.Diagnostics.Process.Start("http://www." & LCase(Form1.ProgName) & ".plugin-vendor.example")
     Else
-      System.Diagnostics.Process.Start("http://www." & LCase("iXDim") & ".en.plugin-vendor.example")
+      System.Diagnostics.Process.Start("http://www." & LCase(Form1.ProgName) & ".en.plugin-vendor.example")
     End If
   End Sub
 
